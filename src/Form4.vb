@@ -195,7 +195,7 @@ Public Class Form4
             Exit Sub
         End Try
         '
-        Me.Label1.Text = dr.Cells(2).Value & " " & dr.Cells(3).Value
+        Me.Label2.Text = dr.Cells(2).Value & " " & dr.Cells(3).Value
         Me.TextBox4.Text = dr.Cells(4).Value
         Me.Label8.Text = dr.Cells(6).Value
         Me.Label9.Text = dr.Cells(7).Value
@@ -227,6 +227,10 @@ Public Class Form4
         '===========================================================
         '     DataGridView1からフォーカスを受け取った時の処理：登録情報の検索一覧(Form4) 
         '===========================================================
+        ' Under Mono, Rows.Add fires CellEnter before the new row's values are set.
+        If DataGridView1.Rows(e.RowIndex).Cells(4).Value Is Nothing Then
+            Exit Sub
+        End If
 
         DataGridView1_CellClick(sender, e)
 
