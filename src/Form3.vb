@@ -77,10 +77,11 @@ Public Class Form3
 
         Do While dr.Read()
 
-            ' Column 6 holds the stored path; the match is a case-sensitive substring test, so the
-            ' old folder may appear anywhere in it.
-            If dr.GetString(6).Contains(TextBox1.Text) Then     '前フォルダを含んでいるか
-                ReplaceStr = dr.GetString(6).Replace(TextBox1.Text, TextBox2.Text)
+            ' Column 6 holds the stored path; only a path that starts with the old folder and a
+            ' separator is under it, and only that leading folder is replaced (the separator stays).
+            ChkFolder = TextBox1.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+            If dr.GetString(6).StartsWith(ChkFolder) Then     '前フォルダの下にあるか
+                ReplaceStr = TextBox2.Text.TrimEnd(Path.DirectorySeparatorChar) & dr.GetString(6).Substring(ChkFolder.Length - 1)
 
                 '登録情報を更新
                 Form1.SQLBun = "UPDATE PhotoTbl SET Kakuno = '" & ReplaceStr.Replace("'", "''") & "' WHERE PhotoID = '" & dr.GetString(0).Replace("'", "''") & "'"

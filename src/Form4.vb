@@ -192,6 +192,13 @@ Public Class Form4
             ' A comment "X" becomes "写真ファイルが見つかりませんX" every time.
             dr.Cells(5).Value = dr.Cells(5).Value.ToString.Replace("写真ファイルが見つかりません", "")
             dr.Cells(5).Value = "写真ファイルが見つかりません" & dr.Cells(5).Value
+            ' The details of the row shown before are cleared, so none of them stands for this row.
+            Me.Label2.Text = ""
+            Me.Label8.Text = ""
+            Me.Label9.Text = ""
+            Me.TextBox2.Text = ""
+            Me.TextBox4.Text = ""
+            Me.TextBox11.Text = ""
             Exit Sub
         End Try
         '
@@ -269,6 +276,9 @@ Public Class Form4
         Process1.Start()
         '
         Try
+            ' The image shown is disposed first, so that its file is not kept locked.
+            If Me.PictureBox7.Image IsNot Nothing Then Me.PictureBox7.Image.Dispose()
+            Me.PictureBox7.Image = Nothing
             Me.PictureBox7.Image = System.Drawing.Bitmap.FromFile(dr.Cells(4).Value)
             Me.PictureBox7.SizeMode = PictureBoxSizeMode.Zoom
         Catch ex As Exception

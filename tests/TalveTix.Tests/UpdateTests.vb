@@ -16,6 +16,8 @@ Public Class UpdateTests
     Public Sub FolderChangeRewritesJustThePathsUnderTheOldFolder()
         AddPhoto("P1", "09:00:00", "2026/12/01", "a", "/old/pics/a.jpg")
         AddPhoto("P2", "10:00:00", "2026/12/01", "b", "/other/b.jpg")
+        AddPhoto("P3", "11:00:00", "2026/12/01", "c", "/old/pics2/c.jpg")
+        AddPhoto("P4", "12:00:00", "2026/12/01", "d", "/old/pics/old/pics/d.jpg")
         Answer("Yes", "OK")
         Dim Main As Form1 = Update(Sub(f)
                                        f.TextBox1.Text = "/old/pics"
@@ -23,7 +25,7 @@ Public Class UpdateTests
                                        f.Button3.PerformClick()
                                    End Sub)
 
-        Assert.Equal({"/new/pics/a.jpg", "/other/b.jpg"}, Column("SELECT Kakuno FROM PhotoTbl ORDER BY PhotoID"))
+        Assert.Equal({"/new/pics/a.jpg", "/other/b.jpg", "/old/pics2/c.jpg", "/new/pics/old/pics/d.jpg"}, Column("SELECT Kakuno FROM PhotoTbl ORDER BY PhotoID"))
         Assert.Equal("1", Main.KosinSumi)
     End Sub
 
