@@ -75,11 +75,11 @@ Public Class Form3
             Exit Sub
         End Try
 
+        ChkFolder = TextBox1.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
         Do While dr.Read()
 
             ' Column 6 holds the stored path; only a path that starts with the old folder and a
             ' separator is under it, and only that leading folder is replaced (the separator stays).
-            ChkFolder = TextBox1.Text.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
             If dr.GetString(6).StartsWith(ChkFolder) Then     '前フォルダの下にあるか
                 ReplaceStr = TextBox2.Text.TrimEnd(Path.DirectorySeparatorChar) & dr.GetString(6).Substring(ChkFolder.Length - 1)
 
