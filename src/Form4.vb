@@ -96,9 +96,9 @@ Public Class Form4
         '===========================================================
         '       DataGridView1表示開始処理：登録情報の検索一覧(Form4) 
         '===========================================================
-        Dim SaidaiKosuu, BaiKosuu, MaeruiToiduNo As Integer
+        Dim SaidaiKosuu, HyoujiKosuu, SaishuHyoujiNo As Integer
 
-        MaeruiToiduNo = 0
+        SaishuHyoujiNo = 0
         '
         SQLSelectRec = "Select * From PhotoTbl ORDER BY TaishoHiduke ASC, SKTime ASC"
         Try
@@ -125,14 +125,14 @@ Public Class Form4
         Me.TextBox2.Text = ""
         Me.TextBox4.Text = ""
         Me.TextBox11.Text = ""
-        BaiKosuu = 0
+        HyoujiKosuu = 0
         '
         While DRead.Read
             ' Only rows flagged "1" by the search in Form4_Load are listed. Cells are added in
             ' this order: 0 ID, 1 No, 2 date, 3 time, 4 file path, 5 comment, 6 maker, 7 model.
             ' CellClick reads them by these indices.
             If DRead.GetString(4) = "1" Then
-                WkBuf = (BaiKosuu + 1).ToString
+                WkBuf = (HyoujiKosuu + 1).ToString
                 If SaidaiKosuu.ToString.Length - WkBuf.Length = 1 Then
                     WkBuf = " " & WkBuf
                 ElseIf SaidaiKosuu.ToString.Length - WkBuf.Length = 2 Then
@@ -149,16 +149,16 @@ Public Class Form4
                    DRead.GetString(1), DRead.GetString(6), DRead.GetString(3),
                    DRead.GetString(7), DRead.GetString(8))
                 If DRead.GetString(5) = "1" Then
-                    MaeruiToiduNo = BaiKosuu
+                    SaishuHyoujiNo = HyoujiKosuu
                 End If
-                ' BaiKosuu counts the rows shown. If it stays 0, the not-found message is shown
+                ' HyoujiKosuu counts the rows shown. If it stays 0, the not-found message is shown
                 ' below.
-                BaiKosuu = BaiKosuu + 1
+                HyoujiKosuu = HyoujiKosuu + 1
             End If
         End While
         DRead.Close()
         '
-        If BaiKosuu = 0 Then
+        If HyoujiKosuu = 0 Then
             Me.Label11.Text = "検索キーワードを含むレコードが検索できませんでした！"
         End If
 
