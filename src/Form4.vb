@@ -214,7 +214,7 @@ Public Class Form4
         ' Any failure here leaves the diary box empty, because it was cleared above.
         Try
             Com = New System.Data.OleDb.OleDbCommand(Str, Form1.cn)
-            Com.Parameters.AddWithValue("TrgtDay", Convert.ToString(dr.Cells(2).Value))
+            Com.Parameters.AddWithValue("TrgtDay", dr.Cells(2).Value)
             NippoRead = Com.ExecuteReader
             ' If several diary rows share the day, the last one read is the one shown.
             While NippoRead.Read
